@@ -204,9 +204,9 @@ public class ToolBoxVS2003
 	/// </summary>
 	public ToolBoxVS2003()
 	{
-		Type objType = Type.GetTypeFromProgID( VISUALSTUDIO2003 );
-		// The second argument allows a non-public constructor to be used.
-		object objDTEObject = Activator.CreateInstance( objType, true );
+		// Activates the ProgID, as Type.GetTypeFromProgID does on Windows; unlike it, this also
+		// runs under Mono.
+		object objDTEObject = Microsoft.VisualBasic.Interaction.CreateObject( VISUALSTUDIO2003 );
 		dteObject = (DTE)objDTEObject;
 	}
 
