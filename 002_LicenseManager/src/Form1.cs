@@ -46,6 +46,7 @@ namespace LicenseManager
 		private System.Windows.Forms.Button HELPButton;
 		private System.Windows.Forms.ErrorProvider errorProvider1;
 		private LicenseRecord currentLicense;
+		private bool exiting;
 
 		public Form1()
 		{
@@ -384,7 +385,7 @@ namespace LicenseManager
 
 		private void Form1_Load(object sender, System.EventArgs e)
 		{
-			finder=new LicenseFinder(System.Environment.SystemDirectory,"sti*.dat");
+			finder=new LicenseFinder(Global.LicenseDirectory,"sti*.dat");
 			licenses=new LicensesCollection(finder.FilesFound);
 			string [] productNames=licenses.ProductNames(true);
 			if (productNames!=null && productNames.Length>0)
@@ -725,6 +726,14 @@ namespace LicenseManager
 			{
 				deactivateControlsIn(ctrl.Controls);
 			}
+			// Application.Exit closes this form, whose Closing handler comes back here. Mono's
+			// Application.Exit has no guard against that, so without this one it recurses until
+			// the stack overflows.
+			if (exiting)
+			{
+				return;
+			}
+			exiting=true;
 			Application.Exit();
 		}
 
@@ -757,7 +766,7 @@ namespace LicenseManager
 			CancelEventArgs ev=new CancelEventArgs();		
 			serialNumberTextBox_Validating(sender,ev);
 			
-			if (!isUpgradeCheckBox.Checked)
+			if (!isUpgradeCheckBox.Checked && !ev.Cancel)
 			{
 				UnlockMenu.Enabled=!currentLicense.LicenseInfo.Licensed;
 				contactInfo1.Enabled=!currentLicense.LicenseInfo.Licensed;
