@@ -6,7 +6,8 @@ namespace LicenseManager
 	internal static class Program
 	{
 		/// <summary>
-		/// With the single argument /classic, opens the classic licence form.
+		/// With the single argument /classic, opens the classic licence form; otherwise the
+		/// registration wizard, which reads the first argument as the product to preselect.
 		/// </summary>
 		[STAThread]
 		static void Main(string[] args)
@@ -17,8 +18,7 @@ namespace LicenseManager
 			}
 			else
 			{
-				// The registration wizard is not there yet.
-				Application.Run(new Form1());
+				Application.Run(new RegistrationWizard());
 			}
 		}
 	}

@@ -23,7 +23,10 @@ namespace LicenseManager.Tests
 		public void Dispose()
 		{
 			form.Dispose();
-			// Takes the quit message that Application.Exit leaves, so the next test's boxes stay up.
+			// Takes the quit messages that Application.Exit leaves, so the next test's boxes stay up:
+			// one for each call, and the third failed attempt calls it twice (once more from the
+			// form's Closing handler).
+			Application.DoEvents();
 			Application.DoEvents();
 		}
 
