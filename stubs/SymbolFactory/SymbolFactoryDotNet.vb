@@ -153,12 +153,16 @@ Namespace Global.SymbolFactoryDotNet
             Invalidate()
         End Sub
 
+        Private Function BandColors() As Color()
+            Return New Color() {Band1Color, Band2Color, Band3Color, Band4Color, Band5Color}
+        End Function
+
         ''' <summary>
         ''' The colour of the band a value reaches: the first of Band1 to Band(BandCount - 1) whose
         ''' breakpoint the value reaches, else the last band.
         ''' </summary>
         Protected Function BandColorFor(ByVal value As Integer) As Color
-            Dim colors() As Color = {Band1Color, Band2Color, Band3Color, Band4Color, Band5Color}
+            Dim colors() As Color = BandColors()
             Dim breakpoints() As Short = {Band1IntBreakpoint, Band2IntBreakpoint, Band3IntBreakpoint, Band4IntBreakpoint}
             For i As Integer = 0 To BandCount - 2
                 If value >= breakpoints(i) Then Return colors(i)
@@ -173,9 +177,8 @@ Namespace Global.SymbolFactoryDotNet
                     Return BandColorFor(m_value)
                 Case AnimationModeOptions.Discrete_ColorFill
                     ' The lowest numbered DiscreteValue that is True decides.
-                    Dim colors() As Color = {Band1Color, Band2Color, Band3Color, Band4Color, Band5Color}
                     For i As Integer = 0 To 4
-                        If m_discreteValues(i) Then Return colors(i)
+                        If m_discreteValues(i) Then Return BandColors()(i)
                     Next
             End Select
             If m_blinkMode = BlinkModeOptions.Color_Blink_ColorFill AndAlso m_blinkOn Then Return m_blinkColor
