@@ -132,7 +132,12 @@ namespace LicenseManager.Tests
 				computerId = ((ContactUs)box).ComputerID;
 			});
 			Assert.Equal(Field<TextBox>("ComputerIdTextbox").Text, computerId);
-			Assert.Equal(new[] { "AboutBox" }, Dialogs.Answer(Field<MenuItem>("AboutMenuItem").PerformClick));
+			string about = null;
+			Assert.Equal(new[] { "AboutBox" }, Dialogs.Answer(Field<MenuItem>("AboutMenuItem").PerformClick, delegate(Form box)
+			{
+				about = box.Controls[0].Text;
+			}));
+			Assert.Equal("License Manager\nVersion 1.0.0\nExample Vendor", about);
 
 			Field<MenuItem>("ExitMenuItem").PerformClick();
 			Assert.False(form.Visible);
