@@ -144,6 +144,7 @@ public class ToolBoxVS2003
 										"(Bad command: " + strParameter + ")", 
 										"Visual Studio 2003 Toolbox Installer", 
 										MessageBoxButtons.OK, MessageBoxIcon.Error );
+						if ( m_LogFile != null ) { m_LogFile.Close(); m_LogFile = null; }
 						return;
 					}
 				}
@@ -153,6 +154,7 @@ public class ToolBoxVS2003
 		catch( Exception ex )
 		{
 			MessageBox.Show( ex.ToString(), "Unable to Parse the Command Line", MessageBoxButtons.OK, MessageBoxIcon.Warning );
+			if ( m_LogFile != null ) { m_LogFile.Close(); m_LogFile = null; }
 			return;
 		}
 

@@ -1,6 +1,8 @@
 using System;
+using System.Collections;
 using System.Diagnostics;
 using System.IO;
+using System.Reflection;
 using System.Windows.Forms;
 using Xunit;
 
@@ -67,6 +69,30 @@ namespace ToolBoxVS2003.Tests
 			Assert.Contains(log, line => line.StartsWith("Exception while installing " + missing + ": "));
 			Assert.DoesNotContain(log, line => line.StartsWith("Successfully added"));
 			Assert.Equal("T deleted", log[log.Length - 1]);
+		}
+
+		[Fact]
+		public void ABadArgumentAfterALoggedTaskStillWritesTheLog()
+		{
+			// An unknown switch, and a switch without its tab. Main runs in this process, so that the
+			// box that reports the bad argument can be answered.
+			string home = Directory.GetCurrentDirectory();
+			foreach (string bad in new[] { "/x", "/u" })
+			{
+				string folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName());
+				Directory.CreateDirectory(folder);
+				Directory.SetCurrentDirectory(folder);
+				using (Timer timer = new Timer { Interval = 20 })
+				{
+					timer.Tick += delegate { foreach (Form box in new ArrayList(Application.OpenForms)) { box.DialogResult = DialogResult.OK; } };
+					timer.Start();
+					typeof(ToolBoxVS2003).GetMethod("Main", BindingFlags.Static | BindingFlags.NonPublic).Invoke(null, new object[] { new[] { "/id", ControlsDll, "T", bad } });
+				}
+				Directory.SetCurrentDirectory(home);
+
+				Assert.Equal(new[] { "New Task: Install " + ControlsDll + " to T" }, File.ReadAllLines(Path.Combine(folder, "AddAppToToolbox.log")));
+				Directory.Delete(folder, true);
+			}
 		}
 	}
 }
