@@ -16,7 +16,7 @@ namespace LicenseManager
 		{
 			get
 			{
-				return this. m_serialNumber;
+				return this.m_serialNumber;
 			}
 			set
 			{
@@ -25,7 +25,7 @@ namespace LicenseManager
 				{
 					return;
 				}
-				this. m_serialNumber=value;
+				this.m_serialNumber=value;
 				OnPropertyChanged( new PropertyChangedEventArgs("SerialNumber"));
 			}
 		}

@@ -105,16 +105,16 @@ namespace LicenseManager {
             } catch { }
             // args[0] is the executable path. The first real argument names the product to
             // preselect.
-            string productToFoucus = args != null && args.Length > 1 ? args[1] : null;
+            string productToFocus = args != null && args.Length > 1 ? args[1] : null;
 
             LicensesCollection licenses = m_form.Licenses;
             comboBox1.DataBindings.Add("SelectedItem", m_form, "SelectedProduct", false, DataSourceUpdateMode.OnPropertyChanged);
             comboBox1.DataSource = licenses.GetRecords(true);
             if (comboBox1.Items.Count > 0) {
-                if (!string.IsNullOrEmpty(productToFoucus)) {
+                if (!string.IsNullOrEmpty(productToFocus)) {
                     // On a DropDownList this selects the item whose ProductName matches. When
                     // nothing matches, the check below falls back to the first product.
-                    comboBox1.Text = productToFoucus;
+                    comboBox1.Text = productToFocus;
                 }
 
                 if (comboBox1.SelectedIndex < 0)

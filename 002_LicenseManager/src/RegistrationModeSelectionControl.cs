@@ -65,7 +65,7 @@ namespace LicenseManager
             txtLicense.DataBindings.Add("Text", m_form.LicenseInfo, "SerialNumber", false, DataSourceUpdateMode.OnPropertyChanged);
 			// The bindings may already have filled the box from the saved serial number, so the
 			// Next button is recomputed here.
-			checkSerialNumverValidity ();
+			checkSerialNumberValidity ();
 		}
 
 		#endregion
@@ -79,7 +79,7 @@ namespace LicenseManager
 		/// <param name="e">Event Argument.</param>
         private void txtLicense_TextChanged(object sender, EventArgs e)
 		{
-			checkSerialNumverValidity ();
+			checkSerialNumberValidity ();
 		}
 
 		#endregion
@@ -114,7 +114,7 @@ namespace LicenseManager
 		/// <summary>
 		/// Set the Next button status.
 		/// </summary>
-		private void checkSerialNumverValidity()
+		private void checkSerialNumberValidity()
 		{
 			m_form.btnNext.Enabled = isSerialNumberValid ();
 		}
@@ -131,7 +131,7 @@ namespace LicenseManager
             base.UpdateComponents();
             // Recomputed on each update because the selected product, and with it the prefix, may
             // have changed since the text was last checked.
-            checkSerialNumverValidity();
+            checkSerialNumberValidity();
         }
 
 		#endregion
@@ -147,7 +147,7 @@ namespace LicenseManager
             base.Dispose(disposing);
         }
 
-        #region Code g閚exe par le Concepteur de composants
+        #region Code généré par le Concepteur de composants
 
         /// <summary> 
         /// Required method for Designer support - do not modify 

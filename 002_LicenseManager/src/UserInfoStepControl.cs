@@ -25,7 +25,7 @@ namespace LicenseManager {
         private TextBox txtCompany;
         private TextBox txtEmail;
         private TextBox txtTelephone;
-        private GroupBox gbUserIfno;
+        private GroupBox gbUserInfo;
         private ErrorProvider errorProvider1;
 
         
@@ -58,7 +58,7 @@ namespace LicenseManager {
             lblCompany.Text = string.Format("{0}:", Resources.lblCompany);
             lblEmail.Text = string.Format("{0}:", Resources.lblMail);
             lblTelephone.Text = string.Format("{0}:", Resources.lblTel);
-            gbUserIfno.Text = Resources.lblUserInformation;            
+            gbUserInfo.Text = Resources.lblUserInformation;            
         }
 
         /// <summary>
@@ -179,9 +179,9 @@ namespace LicenseManager {
             this.txtCompany = new System.Windows.Forms.TextBox();
             this.txtEmail = new System.Windows.Forms.TextBox();
             this.txtTelephone = new System.Windows.Forms.TextBox();
-            this.gbUserIfno = new System.Windows.Forms.GroupBox();
+            this.gbUserInfo = new System.Windows.Forms.GroupBox();
             this.errorProvider1 = new System.Windows.Forms.ErrorProvider(this.components);
-            this.gbUserIfno.SuspendLayout();
+            this.gbUserInfo.SuspendLayout();
             ((System.ComponentModel.ISupportInitialize)(this.errorProvider1)).BeginInit();
             this.SuspendLayout();
             // 
@@ -265,24 +265,24 @@ namespace LicenseManager {
             this.txtTelephone.TabIndex = 5;
             this.txtTelephone.TextChanged += new System.EventHandler(this.required_field_TextChanged);
             // 
-            // gbUserIfno
+            // gbUserInfo
             // 
-            this.gbUserIfno.Controls.Add(this.lblFirstName);
-            this.gbUserIfno.Controls.Add(this.txtFirstName);
-            this.gbUserIfno.Controls.Add(this.txtTelephone);
-            this.gbUserIfno.Controls.Add(this.txtEmail);
-            this.gbUserIfno.Controls.Add(this.lblLastName);
-            this.gbUserIfno.Controls.Add(this.txtCompany);
-            this.gbUserIfno.Controls.Add(this.lblCompany);
-            this.gbUserIfno.Controls.Add(this.txtLastName);
-            this.gbUserIfno.Controls.Add(this.lblEmail);
-            this.gbUserIfno.Controls.Add(this.lblTelephone);
-            this.gbUserIfno.Location = new System.Drawing.Point(10, 10);
-            this.gbUserIfno.Name = "gbUserIfno";
-            this.gbUserIfno.Size = new System.Drawing.Size(365, 185);
-            this.gbUserIfno.TabIndex = 15;
-            this.gbUserIfno.TabStop = false;
-            this.gbUserIfno.Text = "User Information";
+            this.gbUserInfo.Controls.Add(this.lblFirstName);
+            this.gbUserInfo.Controls.Add(this.txtFirstName);
+            this.gbUserInfo.Controls.Add(this.txtTelephone);
+            this.gbUserInfo.Controls.Add(this.txtEmail);
+            this.gbUserInfo.Controls.Add(this.lblLastName);
+            this.gbUserInfo.Controls.Add(this.txtCompany);
+            this.gbUserInfo.Controls.Add(this.lblCompany);
+            this.gbUserInfo.Controls.Add(this.txtLastName);
+            this.gbUserInfo.Controls.Add(this.lblEmail);
+            this.gbUserInfo.Controls.Add(this.lblTelephone);
+            this.gbUserInfo.Location = new System.Drawing.Point(10, 10);
+            this.gbUserInfo.Name = "gbUserInfo";
+            this.gbUserInfo.Size = new System.Drawing.Size(365, 185);
+            this.gbUserInfo.TabIndex = 15;
+            this.gbUserInfo.TabStop = false;
+            this.gbUserInfo.Text = "User Information";
             // 
             // errorProvider1
             // 
@@ -293,11 +293,11 @@ namespace LicenseManager {
             // 
             this.AutoScaleDimensions = new System.Drawing.SizeF(6F, 13F);
             this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
-            this.Controls.Add(this.gbUserIfno);
+            this.Controls.Add(this.gbUserInfo);
             this.Name = "UserInfoStepControl";
             this.Size = new System.Drawing.Size(390, 211);
-            this.gbUserIfno.ResumeLayout(false);
-            this.gbUserIfno.PerformLayout();
+            this.gbUserInfo.ResumeLayout(false);
+            this.gbUserInfo.PerformLayout();
             ((System.ComponentModel.ISupportInitialize)(this.errorProvider1)).EndInit();
             this.ResumeLayout(false);
 
