@@ -557,8 +557,7 @@ namespace LicenseManager
 				if (exc!=null)
 				{
 					registrationFailedCount++;
-					string ErrorMessage=exc.Message;
-					MessageBox.Show(ErrorMessage,this.Text,MessageBoxButtons.OK);
+					MessageBox.Show(exc.Message,this.Text,MessageBoxButtons.OK);
 				}
 				exitAppIfHack();
 				

@@ -76,8 +76,7 @@ namespace LicenseManager {
         }
 
         private string getStatusString(Licensing license) {
-            string result = license.Licensed ? getLicensedStatusString(license) : string.Format(Resources.lblNotRegistered, license.ProductName);
-            return result;
+            return license.Licensed ? getLicensedStatusString(license) : string.Format(Resources.lblNotRegistered, license.ProductName);
         }
 
         private string getLicensedStatusString(Licensing license) {
@@ -107,9 +106,8 @@ namespace LicenseManager {
             // preselect.
             string productToFocus = args != null && args.Length > 1 ? args[1] : null;
 
-            LicensesCollection licenses = m_form.Licenses;
             comboBox1.DataBindings.Add("SelectedItem", m_form, "SelectedProduct", false, DataSourceUpdateMode.OnPropertyChanged);
-            comboBox1.DataSource = licenses.GetRecords(true);
+            comboBox1.DataSource = m_form.Licenses.GetRecords(true);
             if (comboBox1.Items.Count > 0) {
                 if (!string.IsNullOrEmpty(productToFocus)) {
                     // On a DropDownList this selects the item whose ProductName matches. When

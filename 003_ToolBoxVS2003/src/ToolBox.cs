@@ -208,8 +208,7 @@ public class ToolBoxVS2003
 	{
 		// Activates the ProgID, as Type.GetTypeFromProgID does on Windows; unlike it, this also
 		// runs under Mono.
-		object objDTEObject = Microsoft.VisualBasic.Interaction.CreateObject( VISUALSTUDIO2003 );
-		dteObject = (DTE)objDTEObject;
+		dteObject = (DTE)Microsoft.VisualBasic.Interaction.CreateObject( VISUALSTUDIO2003 );
 	}
 
 	/// <summary>
