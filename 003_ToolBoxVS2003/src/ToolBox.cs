@@ -247,7 +247,7 @@ public class ToolBoxVS2003
 		{
 			WriteLog( string.Format( "Installing {0} into tab {1}", assemblyPath, toolboxTab ) );
 			// The window found by this identifier is the one whose Object is cast to ToolBox.
-			Window window = dteObject.Windows.Item( "{B1E99781-AB81-11D0-B683-00AA00A3EE26}" );
+			Window window = dteObject.Windows.Item( Constants.vsWindowKindToolbox );
 			ToolBoxTabs tabs = ((ToolBox)window.Object).ToolBoxTabs;
                 
 			ToolBoxTab targetTab = FindTab( toolboxTab, true );
@@ -312,7 +312,7 @@ public class ToolBoxVS2003
               
 	private ToolBoxTab FindTab( string tabName, bool createIfNotFound ) 
 	{
-		Window window = dteObject.Windows.Item( "{B1E99781-AB81-11D0-B683-00AA00A3EE26}" );
+		Window window = dteObject.Windows.Item( Constants.vsWindowKindToolbox );
 		ToolBoxTabs tabs = ((ToolBox)window.Object).ToolBoxTabs;
 		ToolBoxTab tab = null;
                 

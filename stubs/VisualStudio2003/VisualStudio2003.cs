@@ -94,7 +94,6 @@ namespace VisualStudio2003
 	/// </summary>
 	public class WindowList : Windows
 	{
-		internal const string ToolBoxKind = "{B1E99781-AB81-11D0-B683-00AA00A3EE26}";
 		private readonly ToolBoxWindow toolBoxWindow;
 
 		internal WindowList(ToolBoxWindow toolBoxWindow)
@@ -104,7 +103,7 @@ namespace VisualStudio2003
 
 		public Window Item(object index)
 		{
-			if (string.Equals(index as string, ToolBoxKind, StringComparison.OrdinalIgnoreCase))
+			if (string.Equals(index as string, Constants.vsWindowKindToolbox, StringComparison.OrdinalIgnoreCase))
 			{
 				return toolBoxWindow;
 			}
